@@ -19,6 +19,15 @@ Public Class EnvoiTests
         Sub(f) Cliquer(f, "CmdOK")}
 
     <Fact>
+    Sub Envoi_SansMethode_BoutonMasque()
+        For Each methode As Short In {0, -1}
+            Dim impression As classe_ObjImpression = Preparer({"Fiche patient", "fiche.rpt", 5})
+            impression.StructMessagerie = Message(methode, 0)
+            Piloter(impression, Sub(f) Assert.False(Controle(Of Button)(f, "CmdMessage").Visible))
+        Next
+    End Sub
+
+    <Fact>
     Sub Envoi_SMTP_LivreLeRapportExporte()
         Using serveur As New ServeurSmtp
             Dim impression As classe_ObjImpression = Preparer({"Fiche patient", "fiche.rpt", 5})
