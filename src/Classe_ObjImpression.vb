@@ -182,6 +182,7 @@ Public Class classe_ObjImpression
         ' ShowDialog blocks the caller until the form is closed.
         Dim wfrm As New FrmImprimer
         wfrm.ShowDialog()
+        wfrm.Dispose()
     End Sub
 
     ''' <summary>

@@ -176,6 +176,7 @@ Friend Class FrmImprimer
 
     Private Sub lstmodeles_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
             Handles LstModeles.SelectedIndexChanged
+        If LstModeles.SelectedIndex < 0 Then Exit Sub
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         System.IO.Directory.SetCurrentDirectory(RepertoireActuel)
@@ -330,9 +331,8 @@ Friend Class FrmImprimer
 
                 rptDoc.Export()
 
-                If Not (iCompteNbFichiers > 20) Then
-                    NomDufichier(iCompteNbFichiers) = NomFichierSortie
-                End If
+                If iCompteNbFichiers > UBound(NomDufichier) Then ReDim Preserve NomDufichier(iCompteNbFichiers)
+                NomDufichier(iCompteNbFichiers) = NomFichierSortie
 
                 Select Case vgMessage.MethEnvoi
                     Case 0
@@ -341,21 +341,21 @@ Friend Class FrmImprimer
                             Try
                                 File.Delete(NomDufichier(iCompteNbFichiers))
                             Catch ex As Exception
-                                If Not (iCompteNbFichiers > 20) Then iCompteNbFichiers = iCompteNbFichiers + 1
+                                iCompteNbFichiers = iCompteNbFichiers + 1
                             End Try
                         End If
                     Case 1
                         EnvoiMailTo()
-                        If Not (iCompteNbFichiers > 20) Then iCompteNbFichiers = iCompteNbFichiers + 1
+                        iCompteNbFichiers = iCompteNbFichiers + 1
                     Case 2
                         EnvoiCdeMessagerie()
-                        If Not (iCompteNbFichiers > 20) Then iCompteNbFichiers = iCompteNbFichiers + 1
+                        iCompteNbFichiers = iCompteNbFichiers + 1
                     Case 3
                         EnvoiOutlook()
-                        If Not (iCompteNbFichiers > 20) Then iCompteNbFichiers = iCompteNbFichiers + 1
+                        iCompteNbFichiers = iCompteNbFichiers + 1
                     Case 4
                         EnvoiMAPI()
-                        If Not (iCompteNbFichiers > 20) Then iCompteNbFichiers = iCompteNbFichiers + 1
+                        iCompteNbFichiers = iCompteNbFichiers + 1
                 End Select
             Catch ex As Exception
                 AffMessage(RetourneChaine(17) & ex.ToString)
@@ -369,6 +369,7 @@ Friend Class FrmImprimer
 
         Dim SmtpMail As New SmtpClient
         Dim Message As New MailMessage
+        Dim enclosure As Attachment = Nothing
 
         Try
             SmtpMail.Host = vgMessage.Serveur
@@ -381,7 +382,7 @@ Friend Class FrmImprimer
                 End If
             End If
 
-            Dim enclosure As New Attachment(NomDufichier(iCompteNbFichiers))
+            enclosure = New Attachment(NomDufichier(iCompteNbFichiers))
             Message.Subject = vgMessage.SujetMessage
             Message.To.Add(vgMessage.EnvoiaMessage)
             If vgMessage.ExpeditMessage <> "" Then
@@ -395,14 +396,13 @@ Friend Class FrmImprimer
             Message.Body = vgMessage.CorpsMessage
             Message.Attachments.Add(enclosure)
             SmtpMail.Send(Message)
-            Try
-                enclosure.Dispose()
-                Message.Dispose()
-            Catch
-            End Try
         Catch ex As Exception
             AffMessage(RetourneChaine(16) & ex.ToString)
             Exit Sub
+        Finally
+            If enclosure IsNot Nothing Then enclosure.Dispose()
+            Message.Dispose()
+            SmtpMail.Dispose()
         End Try
 
     End Sub

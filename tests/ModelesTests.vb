@@ -10,9 +10,13 @@ Public Class ModelesTests
         Piloter(impression,
                 Sub(f)
                     Assert.Equal({"Fiche patient"}, Liste(f))
+                    ' A model chosen, then none, as emptying the list on a switch does under Windows.
+                    Choisir(f, 0)
+                    Choisir(f, -1)
                     Controle(Of RadioButton)(f, "RdbType1").Checked = True
                     Assert.Equal({"Liste des patients", "Liste par service"}, Liste(f))
-                End Sub)
+                End Sub,
+                Sub(f) Assert.Equal("FrmImprimer", f.Name))
     End Sub
 
     <Fact>
