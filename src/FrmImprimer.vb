@@ -184,7 +184,7 @@ Friend Class FrmImprimer
         'Affichage du modèle:
         Dim i As Short
 
-        Dim LidErreur As Boolean
+        Dim ErreurFormule As Boolean
         Try
             i = LstModeles.SelectedIndex
             TextBox1.Text = objetDataSet.Tables.Item(0).Rows(i).Item(1)
@@ -207,13 +207,13 @@ Friend Class FrmImprimer
                     Else
                         rptDoc.RecordSelectionFormula = rptDoc.RecordSelectionFormula + " AND " + ParamModele
                     End If
-                    LidErreur = False
+                    ErreurFormule = False
                 Catch e As Exception
-                    LidErreur = True
+                    ErreurFormule = True
                     AffMessage(RetourneChaine(12) & " : " & e.Message)
                 End Try
             End If
-            If Not LidErreur Then
+            If Not ErreurFormule Then
                 crAper.ReportSource = Nothing
                 crAper.ReportSource = rptDoc
             End If
@@ -241,10 +241,10 @@ Friend Class FrmImprimer
     Private Sub AffMessage(ByVal strMess As String)
 
         On Error Resume Next
-        Dim refF1 As New FrmMessageRes
-        refF1.Text = RetourneChaine(11)         'Saisie incorrecte
-        refF1.TxtMess.Text = strMess
-        refF1.ShowDialog()
+        Dim fenetreMessage As New FrmMessageRes
+        fenetreMessage.Text = RetourneChaine(11)         'Saisie incorrecte
+        fenetreMessage.TxtMess.Text = strMess
+        fenetreMessage.ShowDialog()
 
     End Sub
 
@@ -433,21 +433,21 @@ Friend Class FrmImprimer
 
     Private Sub EnvoiCdeMessagerie()
 
-        Dim CmdMAPI As String
-        CmdMAPI = vgMessage.PhraseCde & vgMessage.PhraseExpa & vgMessage.EnvoiaMessage
+        Dim CmdMessagerie As String
+        CmdMessagerie = vgMessage.PhraseCde & vgMessage.PhraseExpa & vgMessage.EnvoiaMessage
         If vgMessage.ccaMessage <> "" Then
-            CmdMAPI = CmdMAPI & vgMessage.PhraseCC & vgMessage.ccaMessage
+            CmdMessagerie = CmdMessagerie & vgMessage.PhraseCC & vgMessage.ccaMessage
         End If
         If vgMessage.SujetMessage <> "" Then
-            CmdMAPI = CmdMAPI & vgMessage.PhraseSujet & vgMessage.SujetMessage
+            CmdMessagerie = CmdMessagerie & vgMessage.PhraseSujet & vgMessage.SujetMessage
         End If
         If vgMessage.CorpsMessage <> "" Then
-            CmdMAPI = CmdMAPI & vgMessage.PhraseCorps & vgMessage.CorpsMessage
+            CmdMessagerie = CmdMessagerie & vgMessage.PhraseCorps & vgMessage.CorpsMessage
         End If
-        CmdMAPI = CmdMAPI & vgMessage.PhrasePieceJ & NomDufichier(iCompteNbFichiers) & vgMessage.PhraseFin
+        CmdMessagerie = CmdMessagerie & vgMessage.PhrasePieceJ & NomDufichier(iCompteNbFichiers) & vgMessage.PhraseFin
 
         Try
-            Shell(CmdMAPI, vbNormalFocus)
+            Shell(CmdMessagerie, vbNormalFocus)
         Catch ex As Exception
             AffMessage(RetourneChaine(16) & ex.ToString)
             Exit Sub
