@@ -69,15 +69,13 @@ Friend Class FrmImprimer
         TextBox1.Visible = FichierVisible
 
         AffichagePossible = True
-        Dim capture2 As Icon = DirectCast(My.Resources.ResourceManager.GetObject("annuler"), Icon)
-        cmdEP.Image = capture2.ToBitmap
+        cmdEP.Image = DirectCast(My.Resources.ResourceManager.GetObject("annuler"), Icon).ToBitmap
         ClickRDB(0)
 
         If (vgMessage.MethEnvoi = 0 And vgMessage.Serveur = "") Or vgMessage.MethEnvoi < 0 Then
             CmdMessage.Visible = False
         Else
-            capture2 = DirectCast(My.Resources.ResourceManager.GetObject("envoimessage"), Icon)
-            CmdMessage.Image = capture2.ToBitmap
+            CmdMessage.Image = DirectCast(My.Resources.ResourceManager.GetObject("envoimessage"), Icon).ToBitmap
 
             vLocFrmEnvoi.TextBox2.Text = vgMessage.SujetMessage
             vLocFrmEnvoi.TextBox3.Text = vgMessage.EnvoiaMessage

@@ -13,7 +13,7 @@ Friend Module GlobauxObjImpr64b
         Try
             ' With vgLangage 2 and index 15 the key is "str2015". A missing key returns Nothing;
             ' only an exception yields an empty string.
-            RetourneChaine = My.Resources.ResourceManager.GetString("str" & CStr(CInt(vgLangage * 1000) + index))
+            RetourneChaine = My.Resources.ResourceManager.GetString("str" & CStr(vgLangage * 1000 + index))
         Catch
             RetourneChaine = ""
         End Try
